@@ -34,7 +34,7 @@ Module HttpDemo
             If (http.LastError = 0) Then Console.WriteLine(strContent)
 
             http.Disconnect()
-            Console.WriteLine("Connect, result: " & http.LastError.ToString & " (" & http.GetErrorDescription(http.LastError) & ")")
+            Console.WriteLine("Disconnect, result: " & http.LastError.ToString & " (" & http.GetErrorDescription(http.LastError) & ")")
         End If
 
         ' -------------------------------------------------------------------------

@@ -1,0 +1,9 @@
+#!/usr/bin/env bash
+# Builds everything and runs all tests on a clean machine: installs what is missing, starts the peers.
+set -euo pipefail
+cd "$(dirname "$0")/.."
+export DEBIAN_FRONTEND=noninteractive MONO_IOMAP=all
+need="mono-complete xvfb chrony"
+dpkg -s $need >/dev/null 2>&1 || { apt-get update -qq && apt-get install -y -qq $need >/dev/null; }
+bash tests/peers.sh
+dotnet test All.slnx "$@"
