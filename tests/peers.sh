@@ -19,4 +19,14 @@ up tcp 80 || daemon python3 -m http.server 80 --bind 127.0.0.1 --directory "$her
 pkill -x chronyd && sleep 1
 printf 'local stratum 10\nallow 127.0.0.1\nbindaddress 127.0.0.1\ncmdport 0\npidfile /tmp/chronyd.pid\n' > /tmp/chrony-tests.conf
 daemon chronyd -x -u root -f /tmp/chrony-tests.conf
+
+# DNS (013): BIND, authoritative for the test zones in dns/
+pkill -x named && sleep 1
+mkdir -p /tmp/named-tests
+sed "s|ZONES|$here/dns|" "$here/dns/named.conf" > /tmp/named-tests/named.conf
+daemon named -u root -c /tmp/named-tests/named.conf
+
+# TFTP (007): tftpd-hpa serving tftp/
+pkill -x in.tftpd
+daemon in.tftpd -l -a 127.0.0.1:69 -s "$here/tftp"
 sleep 2

@@ -12,7 +12,7 @@ namespace TftpGetDemo
     {
         static void Main(string[] args)
         {
-            System.String sServer = "192.168.31.98";		// TFTP server name
+            System.String sServer = System.Configuration.ConfigurationManager.AppSettings["TftpServer"];		// TFTP server name, from App.config
             System.String sSource = "test.txt";			// source (remote) filename
             System.String sTarget = "test.txt";			// Destination (local) filename
 
