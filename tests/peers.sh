@@ -8,7 +8,7 @@ daemon() {
     exec setsid "$@" </dev/null >/dev/null 2>&1 ) &
 }
 
-for name in www.sockettest.example ntp.timeserver.example; do
+for name in www.sockettest.example ntp.timeserver.example ftp.sample-host.example; do
   grep -q " $name\$" /etc/hosts || echo "127.0.0.1 $name" >> /etc/hosts
 done
 
@@ -29,4 +29,23 @@ daemon named -u root -c /tmp/named-tests/named.conf
 # TFTP (007): tftpd-hpa serving tftp/
 pkill -x in.tftpd
 daemon in.tftpd -l -a 127.0.0.1:69 -s "$here/tftp"
+
+# FTP (019): pyftpdlib serving ftp/ to anonymous users
+up tcp 21 || daemon /usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 21 -d "$here/ftp"
+
+# SSH (015) and rsh: user sshtest with a password and a key; sshd on 127.0.0.1:22; rshd through inetd on 514
+id sshtest >/dev/null 2>&1 || useradd -m -s /bin/sh sshtest
+echo 'sshtest:Secret-123' | chpasswd
+mkdir -p /tmp/sshd-tests /run/sshd
+cd /tmp/sshd-tests
+[ -f host_key ] || ssh-keygen -q -t ed25519 -N '' -f host_key
+[ -f client_key ] || ssh-keygen -q -t rsa -b 2048 -m PEM -N '' -f client_key
+install -d -o sshtest -m 700 /home/sshtest/.ssh
+install -o sshtest -m 600 client_key.pub /home/sshtest/.ssh/authorized_keys
+printf 'localhost root\n127.0.0.1 root\n' | install -o sshtest -m 600 /dev/stdin /home/sshtest/.rhosts
+printf 'ListenAddress 127.0.0.1\nHostKey /tmp/sshd-tests/host_key\nPidFile /tmp/sshd-tests/sshd.pid\nPasswordAuthentication yes\nKbdInteractiveAuthentication no\nUsePAM yes\nSubsystem sftp internal-sftp\n' > sshd_config
+up tcp 22 || daemon /usr/sbin/sshd -f /tmp/sshd-tests/sshd_config
+echo "127.0.0.1:shell stream tcp nowait root /usr/sbin/in.rshd in.rshd" > inetd.conf
+up tcp 514 || daemon /usr/sbin/inetd /tmp/sshd-tests/inetd.conf
+cd "$here"
 sleep 2

@@ -46,11 +46,11 @@ Module FtpGetDemo
 
           Console.WriteLine( "FindNextFile, result: " + objFtpServer.LastError.ToString + " (" + objFtpServer.GetErrorDescription( objFtpServer.LastError ) + ")" )
         Loop
-
-        ' Disconnect 
-        objFtpServer.Disconnect()
-        Console.WriteLine( "Disconnect, result: " + objFtpServer.LastError.ToString + " (" + objFtpServer.GetErrorDescription( objFtpServer.LastError ) + ")" )
       End If
+
+      ' Disconnect 
+      objFtpServer.Disconnect()
+      Console.WriteLine( "Disconnect, result: " + objFtpServer.LastError.ToString + " (" + objFtpServer.GetErrorDescription( objFtpServer.LastError ) + ")" )
     End If
 
     Console.WriteLine( "Ready." )
