@@ -48,4 +48,13 @@ up tcp 22 || daemon /usr/sbin/sshd -f /tmp/sshd-tests/sshd_config
 echo "127.0.0.1:shell stream tcp nowait root /usr/sbin/in.rshd in.rshd" > inetd.conf
 up tcp 514 || daemon /usr/sbin/inetd /tmp/sshd-tests/inetd.conf
 cd "$here"
+
+# SNMP (022, 012): snmpd on 127.0.0.1:161 (community public, the system group only); snmptrapd on 162 logging traps
+mkdir -p /tmp/snmp-tests
+printf 'agentAddress udp:127.0.0.1:161\nview systemview included .1.3.6.1.2.1.1\nrocommunity public 127.0.0.1 -V systemview\n' > /tmp/snmp-tests/snmpd.conf
+echo "disableAuthorization yes" > /tmp/snmp-tests/snmptrapd.conf
+touch /tmp/snmp-tests/traps.log
+pkill -x snmpd; pkill -x snmptrapd; sleep 1
+daemon snmpd -C -c /tmp/snmp-tests/snmpd.conf -Lf /tmp/snmp-tests/snmpd.log -p /tmp/snmp-tests/snmpd.pid
+daemon snmptrapd -C -c /tmp/snmp-tests/snmptrapd.conf -m "" -n -On -Lf /tmp/snmp-tests/traps.log -p /tmp/snmp-tests/snmptrapd.pid udp:127.0.0.1:162
 sleep 2

@@ -3,7 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 export DEBIAN_FRONTEND=noninteractive MONO_IOMAP=all
-need="mono-complete xvfb chrony bind9 tftpd-hpa python3-pyftpdlib openssh-server rsh-redone-server openbsd-inetd"
+need="mono-complete xvfb chrony bind9 tftpd-hpa python3-pyftpdlib openssh-server rsh-redone-server openbsd-inetd snmpd snmptrapd libsnmp-base"
 dpkg -s $need >/dev/null 2>&1 || { apt-get update -qq && apt-get install -y -qq $need >/dev/null; }
 bash tests/peers.sh
 dotnet test All.slnx "$@"

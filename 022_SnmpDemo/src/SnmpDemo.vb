@@ -70,9 +70,9 @@ Module SnmpDemo
                     PrintSnmpObject(objSnmpObject)
                     objSnmpObject = objSnmpManager.GetNext()
                 Loop
-                objSnmpManager.Close()
-                Console.WriteLine("Close, result: " & objSnmpManager.LastError.ToString & " (" & objSnmpManager.GetErrorDescription(objSnmpManager.LastError) & ")")
             End If
+            objSnmpManager.Close()
+            Console.WriteLine("Close, result: " & objSnmpManager.LastError.ToString & " (" & objSnmpManager.GetErrorDescription(objSnmpManager.LastError) & ")")
         End If
 
         objSnmpManager.Shutdown()

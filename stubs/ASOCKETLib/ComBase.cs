@@ -47,7 +47,7 @@ namespace ASOCKETLib
         public const int InvalidParameter = 1001, HostNotFound = 1002, ConnectFailed = 1003, NotConnected = 1004,
             Timeout = 1005, NetworkError = 1006, ProtocolError = 1007, NoMoreItems = 1008, FileError = 1009,
             AuthenticationFailed = 1010, NotFound = 1011, Refused = 1012, Unreachable = 1013, HttpStatus = 1014,
-            AccessRejected = 1015, HostKeyRefused = 1016, NotImplemented = 1099;
+            AccessRejected = 1015, HostKeyRefused = 1016, MibSyntax = 1017, NotImplemented = 1099;
 
         static readonly Dictionary<int, string> texts = new Dictionary<int, string>
         {
@@ -68,6 +68,7 @@ namespace ASOCKETLib
             [HttpStatus] = "The web server answered with an error status",
             [AccessRejected] = "Access rejected",
             [HostKeyRefused] = "Host key not accepted",
+            [MibSyntax] = "MIB file holds no definitions that could be read",
             [NotImplemented] = "Not available in this replacement",
         };
 
