@@ -57,4 +57,15 @@ touch /tmp/snmp-tests/traps.log
 pkill -x snmpd; pkill -x snmptrapd; sleep 1
 daemon snmpd -C -c /tmp/snmp-tests/snmpd.conf -Lf /tmp/snmp-tests/snmpd.log -p /tmp/snmp-tests/snmpd.pid
 daemon snmptrapd -C -c /tmp/snmp-tests/snmptrapd.conf -m "" -n -On -Lf /tmp/snmp-tests/traps.log -p /tmp/snmp-tests/snmptrapd.pid udp:127.0.0.1:162
+
+# RADIUS (004): freeradius on 127.0.0.1, client localhost with secret testing123, user radtest / Radius-Pass
+pkill -x freeradius && sleep 1
+rm -rf /tmp/radius-tests && mkdir -p /tmp/radius-tests && cp -a /etc/freeradius/3.0 /tmp/radius-tests/raddb
+echo 'radtest Cleartext-Password := "Radius-Pass"' >> /tmp/radius-tests/raddb/mods-config/files/authorize
+sed -i 's/^\(\s*\)ipaddr = \*/\1ipaddr = 127.0.0.1/; s/^\(\s*\)ipv6addr = ::$/\1ipv6addr = ::1/' /tmp/radius-tests/raddb/sites-enabled/default
+daemon freeradius -d /tmp/radius-tests/raddb -l /tmp/radius-tests/radius.log
+
+# Messenger (008): the stand-in of stubs/MsnServer (built first) on 127.0.0.1:1863
+mkdir -p /tmp/msn-tests && touch /tmp/msn-tests/received.txt
+up tcp 1863 || daemon mono "$here/../stubs/MsnServer/bin/Debug/net48/MsnServer.exe" 1863 "$here/msn/accounts.txt" /tmp/msn-tests/received.txt
 sleep 2

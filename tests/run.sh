@@ -3,7 +3,8 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 export DEBIAN_FRONTEND=noninteractive MONO_IOMAP=all
-need="mono-complete xvfb chrony bind9 tftpd-hpa python3-pyftpdlib openssh-server rsh-redone-server openbsd-inetd snmpd snmptrapd libsnmp-base"
+need="mono-complete xvfb chrony bind9 tftpd-hpa python3-pyftpdlib openssh-server rsh-redone-server openbsd-inetd snmpd snmptrapd libsnmp-base freeradius geoip-bin geoip-database"
 dpkg -s $need >/dev/null 2>&1 || { apt-get update -qq && apt-get install -y -qq $need >/dev/null; }
+dotnet build All.slnx
 bash tests/peers.sh
-dotnet test All.slnx "$@"
+dotnet test All.slnx --no-build "$@"

@@ -36,7 +36,7 @@ Module IPtoCountryDemo
             Console.WriteLine(asocket.Host + ":")
             Console.WriteLine("  Country:" + asocket.CountryName)
             Console.WriteLine("  CountryCode:" + asocket.CountryCode)
-            Console.WriteLine("  CountryCode:" + asocket.CountryCodeEx)
+            Console.WriteLine("  CountryCodeEx:" + asocket.CountryCodeEx)
         End If
 
         Console.WriteLine("Ready.")

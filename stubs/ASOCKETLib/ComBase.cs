@@ -62,7 +62,7 @@ namespace ASOCKETLib
             [NoMoreItems] = "No (more) items",
             [FileError] = "Local file could not be read or written",
             [AuthenticationFailed] = "Authentication failed",
-            [NotFound] = "Not found on the remote side",
+            [NotFound] = "Not found",
             [Refused] = "Request refused by the remote side",
             [Unreachable] = "Destination unreachable",
             [HttpStatus] = "The web server answered with an error status",
