@@ -2,6 +2,8 @@
 # Starts the peers that the tests talk to, all on 127.0.0.1, and points the host names the programs fix at them.
 here=$(cd "$(dirname "$0")" && pwd)
 up() { (exec 3<>"/dev/$1/127.0.0.1/$2") 2>/dev/null; }
+# Ends a server of that name that runs (its package may have started one), waiting until it has gone.
+stop() { pkill -x "$1" && while pgrep -x "$1" >/dev/null; do sleep 0.2; done; true; }
 # Starts a server in the background, holding none of this shell's files open (a caller may wait on them).
 daemon() {
   ( for fd in $(ls /proc/$BASHPID/fd); do [ "$fd" -gt 2 ] && eval "exec $fd>&-"; done
@@ -16,18 +18,18 @@ done
 up tcp 80 || daemon python3 -m http.server 80 --bind 127.0.0.1 --directory "$here/www"
 
 # NTP (018): chrony serving its own clock (one the package may have started is replaced)
-pkill -x chronyd && sleep 1
+stop chronyd
 printf 'local stratum 10\nallow 127.0.0.1\nbindaddress 127.0.0.1\ncmdport 0\npidfile /tmp/chronyd.pid\n' > /tmp/chrony-tests.conf
 daemon chronyd -x -u root -f /tmp/chrony-tests.conf
 
 # DNS (013): BIND, authoritative for the test zones in dns/
-pkill -x named && sleep 1
+stop named
 mkdir -p /tmp/named-tests
 sed "s|ZONES|$here/dns|" "$here/dns/named.conf" > /tmp/named-tests/named.conf
 daemon named -u root -c /tmp/named-tests/named.conf
 
 # TFTP (007): tftpd-hpa serving tftp/
-pkill -x in.tftpd
+stop in.tftpd
 daemon in.tftpd -l -a 127.0.0.1:69 -s "$here/tftp"
 
 # FTP (019): pyftpdlib serving ftp/ to anonymous users
@@ -54,12 +56,12 @@ mkdir -p /tmp/snmp-tests
 printf 'agentAddress udp:127.0.0.1:161\nview systemview included .1.3.6.1.2.1.1\nrocommunity public 127.0.0.1 -V systemview\n' > /tmp/snmp-tests/snmpd.conf
 echo "disableAuthorization yes" > /tmp/snmp-tests/snmptrapd.conf
 touch /tmp/snmp-tests/traps.log
-pkill -x snmpd; pkill -x snmptrapd; sleep 1
+stop snmpd; stop snmptrapd
 daemon snmpd -C -c /tmp/snmp-tests/snmpd.conf -Lf /tmp/snmp-tests/snmpd.log -p /tmp/snmp-tests/snmpd.pid
 daemon snmptrapd -C -c /tmp/snmp-tests/snmptrapd.conf -m "" -n -On -Lf /tmp/snmp-tests/traps.log -p /tmp/snmp-tests/snmptrapd.pid udp:127.0.0.1:162
 
 # RADIUS (004): freeradius on 127.0.0.1, client localhost with secret testing123, user radtest / Radius-Pass
-pkill -x freeradius && sleep 1
+stop freeradius
 rm -rf /tmp/radius-tests && mkdir -p /tmp/radius-tests && cp -a /etc/freeradius/3.0 /tmp/radius-tests/raddb
 echo 'radtest Cleartext-Password := "Radius-Pass"' >> /tmp/radius-tests/raddb/mods-config/files/authorize
 sed -i 's/^\(\s*\)ipaddr = \*/\1ipaddr = 127.0.0.1/; s/^\(\s*\)ipv6addr = ::$/\1ipv6addr = ::1/' /tmp/radius-tests/raddb/sites-enabled/default
@@ -68,4 +70,15 @@ daemon freeradius -d /tmp/radius-tests/raddb -l /tmp/radius-tests/radius.log
 # Messenger (008): the stand-in of stubs/MsnServer (built first) on 127.0.0.1:1863
 mkdir -p /tmp/msn-tests && touch /tmp/msn-tests/received.txt
 up tcp 1863 || daemon mono "$here/../stubs/MsnServer/bin/Debug/net48/MsnServer.exe" 1863 "$here/msn/accounts.txt" /tmp/msn-tests/received.txt
+
+# SMTP (024): aiosmtpd on 127.0.0.1:25 keeping what it receives; POP3 (023): dovecot with the mailbox of mail/
+mkdir -p /tmp/mail-tests
+up tcp 25 || { rm -rf /tmp/mail-tests/smtp; daemon /usr/bin/python3 -m aiosmtpd -n -l 127.0.0.1:25 -c aiosmtpd.handlers.Mailbox /tmp/mail-tests/smtp; }
+id mailtest >/dev/null 2>&1 || useradd -m -s /usr/sbin/nologin mailtest
+echo "mailtest:{PLAIN}Pop-Pass" > /tmp/mail-tests/users
+rm -rf /tmp/mail-tests/home && mkdir -p /tmp/mail-tests/home/mailtest/Maildir/new /tmp/mail-tests/home/mailtest/Maildir/cur /tmp/mail-tests/home/mailtest/Maildir/tmp
+for f in 1 2; do cp "$here/mail/$f.eml" "/tmp/mail-tests/home/mailtest/Maildir/new/$f.test"; done
+chown -R mailtest:mailtest /tmp/mail-tests/home
+stop dovecot
+daemon dovecot -c "$here/mail/dovecot.conf"
 sleep 2

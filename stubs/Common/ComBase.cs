@@ -1,17 +1,24 @@
-// Replacement for the ASOCKETLib COM library (not the original): the members that every object of it has.
+// Part of the replacements for the COM libraries (not the originals): the members that every object of them has, and
+// the error codes. Compiled into each replacement library, in that library's namespace.
 using System;
 using System.Collections.Generic;
 using System.IO;
 using System.Net;
 using System.Net.Sockets;
 
+#if AEMAILLIB
+namespace AEMAILLib
+#elif AXMSCTRL
+namespace AXmsCtrl
+#else
 namespace ASOCKETLib
+#endif
 {
-    /// <summary>Version text, LastError and its description: what every ASOCKETLib object offers.</summary>
+    /// <summary>Version text, LastError and its description: what every object of the library offers.</summary>
     public abstract class ComBase
     {
         public string Build => typeof(ComBase).Assembly.GetName().Version.ToString();
-        public string Module => "ASOCKETLib.dll (managed replacement)";
+        public string Module => typeof(ComBase).Assembly.GetName().Name + ".dll (managed replacement)";
         /// <summary>This replacement is never a registered copy.</summary>
         public string ExpirationDate => "Not registered";
         public int LastError { get; protected set; }
@@ -41,7 +48,7 @@ namespace ASOCKETLib
         public ComError(int code) : base(Errors.Describe(code)) { Code = code; }
     }
 
-    /// <summary>All error codes of the library and their descriptions, in one place.</summary>
+    /// <summary>All error codes of the libraries and their descriptions, in one place.</summary>
     public static class Errors
     {
         public const int InvalidParameter = 1001, HostNotFound = 1002, ConnectFailed = 1003, NotConnected = 1004,
