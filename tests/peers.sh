@@ -81,4 +81,8 @@ for f in 1 2; do cp "$here/mail/$f.eml" "/tmp/mail-tests/home/mailtest/Maildir/n
 chown -R mailtest:mailtest /tmp/mail-tests/home
 stop dovecot
 daemon dovecot -c "$here/mail/dovecot.conf"
+
+# SMPP (005): the SMSC stand-in of stubs/SmscServer on 127.0.0.1:2775
+mkdir -p /tmp/smpp-tests && touch /tmp/smpp-tests/submitted.txt
+up tcp 2775 || daemon mono "$here/../stubs/SmscServer/bin/Debug/net48/SmscServer.exe" 2775 "$here/smsc/accounts.txt" /tmp/smpp-tests/submitted.txt
 sleep 2

@@ -6,5 +6,6 @@ export DEBIAN_FRONTEND=noninteractive MONO_IOMAP=all
 need="mono-complete xvfb chrony bind9 tftpd-hpa python3-pyftpdlib openssh-server rsh-redone-server openbsd-inetd snmpd snmptrapd libsnmp-base freeradius geoip-bin geoip-database python3-aiosmtpd dovecot-pop3d"
 dpkg -s $need >/dev/null 2>&1 || { apt-get update -qq && apt-get install -y -qq $need >/dev/null; }
 dotnet build All.slnx
+bash stubs/AXmsCtrl/setup.sh
 bash tests/peers.sh
 dotnet test All.slnx --no-build "$@"
