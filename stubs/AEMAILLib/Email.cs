@@ -69,19 +69,15 @@ namespace AEMAILLib
         }
 
         /// <summary>Runs an operation; MailKit's failures become error codes.</summary>
-        protected void Mail(Action work, Action failed = null)
+        protected void Mail(Action work, Action failed = null) => Try(() =>
         {
-            Try(() =>
-            {
-                try { work(); }
-                catch (AuthenticationException) { throw new ComError(Errors.AuthenticationFailed); }
-                catch (SslHandshakeException) { throw new ComError(Errors.ConnectFailed); }
-                catch (CommandException) { throw new ComError(Errors.Refused); }
-                catch (ProtocolException) { throw new ComError(Errors.ProtocolError); }
-                catch (ServiceNotConnectedException) { throw new ComError(Errors.NotConnected); }
-            });
-            if (LastError != 0) failed?.Invoke();
-        }
+            try { work(); }
+            catch (AuthenticationException) { throw new ComError(Errors.AuthenticationFailed); }
+            catch (SslHandshakeException) { throw new ComError(Errors.ConnectFailed); }
+            catch (CommandException) { throw new ComError(Errors.Refused); }
+            catch (ProtocolException) { throw new ComError(Errors.ProtocolError); }
+            catch (ServiceNotConnectedException) { throw new ComError(Errors.NotConnected); }
+        }, failed ?? delegate { });
     }
 
     public class SmtpServer : MailServer<SmtpClient>

@@ -74,12 +74,6 @@ namespace ASOCKETLib
             Close();
         });
 
-        void Try(Action work, Action failed)
-        {
-            Try(work);
-            if (LastError != 0) failed();
-        }
-
         void Close()
         {
             control?.Close();

@@ -259,12 +259,6 @@ namespace AXmsCtrl
             return data;
         }
 
-        void Try(Action work, Action failed)
-        {
-            Try(work);
-            if (LastError != 0) failed();
-        }
-
         void Close()
         {
             client?.Close();

@@ -33,6 +33,13 @@ namespace ASOCKETLib
             catch (Exception e) { LastError = Errors.From(e); }
         }
 
+        /// <summary>Runs an operation as Try does, then runs failed when it set LastError.</summary>
+        protected void Try(Action work, Action failed)
+        {
+            Try(work);
+            if (LastError != 0) failed();
+        }
+
         protected T Try<T>(Func<T> work, T failed = default(T))
         {
             T result = failed;
