@@ -14,8 +14,8 @@ for name in www.sockettest.example ntp.timeserver.example ftp.sample-host.exampl
   grep -q " $name\$" /etc/hosts || echo "127.0.0.1 $name" >> /etc/hosts
 done
 
-# HTTP (006, 021): the test pages
-up tcp 80 || daemon python3 -m http.server 80 --bind 127.0.0.1 --directory "$here/www"
+# HTTP (006, 021, the web pages): the test pages, and cgi-bin/echo.sh that answers a POST with what was posted
+up tcp 80 || daemon python3 -m http.server 80 --cgi --bind 127.0.0.1 --directory "$here/www"
 
 # NTP (018): chrony serving its own clock (one the package may have started is replaced)
 stop chronyd
@@ -35,7 +35,8 @@ daemon in.tftpd -l -a 127.0.0.1:69 -s "$here/tftp"
 # FTP (019): pyftpdlib serving ftp/ to anonymous users
 up tcp 21 || daemon /usr/bin/python3 -m pyftpdlib -i 127.0.0.1 -p 21 -d "$here/ftp"
 
-# SSH (015) and rsh: user sshtest with a password and a key; sshd on 127.0.0.1:22; rshd through inetd on 514
+# SSH (015) and rsh, telnet (the web pages): user sshtest with a password and a key; sshd on 127.0.0.1:22;
+# rshd (514) and telnetd (23) through inetd
 id sshtest >/dev/null 2>&1 || useradd -m -s /bin/sh sshtest
 echo 'sshtest:Secret-123' | chpasswd
 mkdir -p /tmp/sshd-tests /run/sshd
@@ -47,8 +48,11 @@ install -o sshtest -m 600 client_key.pub /home/sshtest/.ssh/authorized_keys
 printf 'localhost root\n127.0.0.1 root\n' | install -o sshtest -m 600 /dev/stdin /home/sshtest/.rhosts
 printf 'ListenAddress 127.0.0.1\nHostKey /tmp/sshd-tests/host_key\nPidFile /tmp/sshd-tests/sshd.pid\nPasswordAuthentication yes\nKbdInteractiveAuthentication no\nUsePAM yes\nSubsystem sftp internal-sftp\n' > sshd_config
 up tcp 22 || daemon /usr/sbin/sshd -f /tmp/sshd-tests/sshd_config
-echo "127.0.0.1:shell stream tcp nowait root /usr/sbin/in.rshd in.rshd" > inetd.conf
-up tcp 514 || daemon /usr/sbin/inetd /tmp/sshd-tests/inetd.conf
+mkdir -p ~/.ssh && touch ~/.ssh/known_hosts
+grep -q "^127.0.0.1 $(cut -d' ' -f1,2 host_key.pub)" ~/.ssh/known_hosts || echo "127.0.0.1 $(cut -d' ' -f1,2 host_key.pub)" >> ~/.ssh/known_hosts
+printf '127.0.0.1:shell stream tcp nowait root /usr/sbin/in.rshd in.rshd\n127.0.0.1:telnet stream tcp nowait root /usr/sbin/telnetd telnetd\n' > inetd.conf
+stop inetd
+daemon /usr/sbin/inetd /tmp/sshd-tests/inetd.conf
 cd "$here"
 
 # SNMP (022, 012): snmpd on 127.0.0.1:161 (community public, the system group only); snmptrapd on 162 logging traps

@@ -29,11 +29,16 @@ public class SshDemoTests
     }
 
     [Fact]
-    public void UnknownHostKeyIsRefusedWhenNotAccepted()
+    public void OnlyAKnownHostKeyIsTakenWhenNotAccepted()
     {
-        var ssh = new SshClass { Host = "127.0.0.1", UserName = "sshtest", Password = "Secret-123", Command = "id -un", AcceptHostKey = 0 };
+        // tests/peers.sh writes the server's key into ~/.ssh/known_hosts for 127.0.0.1, not for localhost
+        var ssh = new SshClass { Host = "localhost", UserName = "sshtest", Password = "Secret-123", Command = "id -un", AcceptHostKey = 0 };
         ssh.Run();
         Assert.Equal(Errors.HostKeyRefused, ssh.LastError);
         Assert.Equal("", ssh.StdOut);
+        ssh.Host = "127.0.0.1";
+        ssh.Run();
+        Assert.Equal(0, ssh.LastError);
+        Assert.Equal("sshtest\n", ssh.StdOut);
     }
 }
