@@ -46,8 +46,12 @@ namespace activesocketcsharp
                 rc = objSnmpManager.LastError;
             }
 
-            SnmpObject objSnmpObject = (SnmpObject)objSnmpManager.Get(ctlOID.Text);
-            rc = objSnmpManager.LastError;
+            SnmpObject objSnmpObject = null;
+            if (rc == 0)
+            {
+                objSnmpObject = (SnmpObject)objSnmpManager.Get(ctlOID.Text);
+                rc = objSnmpManager.LastError;
+            }
             
             if (rc == 0)
             {
@@ -73,8 +77,12 @@ namespace activesocketcsharp
                 rc = objSnmpManager.LastError;
             }
 
-            SnmpObject objSnmpObject = (SnmpObject)objSnmpManager.Get(ctlOID.Text);
-            rc = objSnmpManager.LastError;
+            SnmpObject objSnmpObject = null;
+            if (rc == 0)
+            {
+                objSnmpObject = (SnmpObject)objSnmpManager.Get(ctlOID.Text);
+                rc = objSnmpManager.LastError;
+            }
 
             if (rc == 0)
             {

@@ -33,6 +33,7 @@ Partial Public Class httppost
         objHttp.UsePost = True
 
         objHttp.UseSSL = ctlUseSSL.Checked
+        objHttp.PostData = "var1=" & ctlVar1.Text & "&var2=" & ctlVar2.Text & "&var3=" & ctlVar3.Text
 
         objHttp.Connect(ctlWebSite.Text)
         lErr = objHttp.LastError

@@ -44,8 +44,10 @@ Public Class snmp
             lLastError = objSnmpManager.LastError
         End If
 
-        objSnmpObject = objSnmpManager.Get(ctlOID.Text)
-        lLastError = objSnmpManager.LastError
+        If lLastError = 0 Then
+            objSnmpObject = objSnmpManager.Get(ctlOID.Text)
+            lLastError = objSnmpManager.LastError
+        End If
 
         If lLastError = 0 Then
             ctlDataType.Text = GetTypeString(objSnmpObject.Type)
@@ -78,8 +80,10 @@ Public Class snmp
             lLastError = objSnmpManager.LastError
         End If
 
-        objSnmpObject = objSnmpManager.Get(ctlOID.Text)
-        lLastError = objSnmpManager.LastError
+        If lLastError = 0 Then
+            objSnmpObject = objSnmpManager.Get(ctlOID.Text)
+            lLastError = objSnmpManager.LastError
+        End If
 
         If lLastError = 0 Then
             objSnmpObject = objSnmpManager.GetNext()

@@ -84,7 +84,7 @@ Public Class snmptrap
     Protected Sub ctlGet_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ctlGet.Click
 
         Dim objSnmpObject As SnmpObject
-        Dim objSnmpTrap As SnmpTrap
+        Dim objSnmpTrap As ASOCKETLib.SnmpTrap
         Dim lngError As Integer
 
         ' reset the manager
@@ -108,7 +108,7 @@ Public Class snmptrap
         If lngError = 0 Then
 
             ' create the snmp trap
-            objSnmpTrap = New SnmpTrap()
+            objSnmpTrap = New ASOCKETLib.SnmpTrap()
 
             ' create the snmp object
             objSnmpObject = New SnmpObject()

@@ -31,7 +31,7 @@ Public Class tftp
         If Not IsPostBack Then
             Me.ctlInfo.Text = "Build: " & objTftp.Build & "; Module: " & objTftp.Module
             Me.ctlHost.Text = ""
-            Me.ctlPort.Text = "22"
+            Me.ctlPort.Text = "69"
             Me.ctlRemoteFile.Text = ""
             Me.ctlLocalFile.Text = ""
             Me.ctlResult.Text = ""

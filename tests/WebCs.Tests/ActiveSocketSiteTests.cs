@@ -152,6 +152,8 @@ public class ActiveSocketSiteTests : IClassFixture<ActiveSocketSite>
         answer = answer.Click("ctlGetNext");
         Assert.Equal("0: Success", answer["ctlResult"]);
         Assert.Equal("1.3.6.1.2.1.1.6.0", answer["ctlOID"]);
+        answer = site.Open("snmp.aspx").Click("ctlGet", ("ctlAgent", "no-such-host.invalid"));
+        Assert.StartsWith("1002", answer["ctlResult"]);
     }
 
     [Fact]
