@@ -50,7 +50,12 @@ namespace AEMAILLib
         protected void Open(string host, int plainPort, string account, string password) => Mail(() =>
         {
             Close();
-            Client = Create(string.IsNullOrEmpty(LogFile) ? (IProtocolLogger)new NullProtocolLogger() : new ProtocolLogger(LogFile));
+            IProtocolLogger logger = new NullProtocolLogger();
+            if (!string.IsNullOrEmpty(LogFile))
+                try { logger = new ProtocolLogger(LocalPath(LogFile)); }
+                catch (IOException) { }                     // a log that cannot be written does not stop the mail
+                catch (UnauthorizedAccessException) { }
+            Client = Create(logger);
             Client.Connect(host, securePort > 0 ? securePort : plainPort, securePort > 0 ? SecureSocketOptions.SslOnConnect : SecureSocketOptions.None);
             if (!string.IsNullOrEmpty(account)) Client.Authenticate(account, password ?? "");
         }, Close);

@@ -90,10 +90,6 @@ namespace AXmsCtrl
         public void ProviderSaveConfig(object file) => Try(() =>
             File.WriteAllLines(LocalPath(file), ProviderSettings.Select(name => name + "=" + GetType().GetProperty(name).GetValue(this))));
 
-        /// <summary>A path as the callers write it, with Windows separators, made usable here.</summary>
-        static string LocalPath(object file) =>
-            Path.DirectorySeparatorChar == '/' ? Convert.ToString(file).Replace('\\', '/') : Convert.ToString(file);
-
         protected void Log(string text)
         {
             if (string.IsNullOrEmpty(LogFile)) return;

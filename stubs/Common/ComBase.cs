@@ -25,6 +25,15 @@ namespace ASOCKETLib
         public string GetErrorDescription(int code) => Errors.Describe(code);
         public virtual void Clear() { LastError = 0; }
 
+        /// <summary>A path as the callers write it (Windows separators, perhaps a drive letter), made usable here.</summary>
+        protected static string LocalPath(object path)
+        {
+            var text = Convert.ToString(path);
+            if (Path.DirectorySeparatorChar != '/') return text;
+            text = text.Replace('\\', '/');
+            return text.Length >= 2 && text[1] == ':' && char.IsLetter(text[0]) ? text.Substring(2) : text;
+        }
+
         /// <summary>Runs one operation: LastError becomes 0, or the code of what went wrong.</summary>
         protected void Try(Action work)
         {

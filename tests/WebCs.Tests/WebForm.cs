@@ -69,9 +69,11 @@ public class WebForm
             fields[area.Groups[1].Value] = WebUtility.HtmlDecode(area.Groups[2].Value);
         foreach (Match select in Regex.Matches(html, "<select\\b[^>]*name=\"([^\"]*)\"[^>]*>(.*?)</select>", RegexOptions.Singleline))
         {
+            // as a browser: the selected option, else a drop-down list's first; a list box with none selected sends nothing
             var chosen = Regex.Match(select.Groups[2].Value, "<option selected=\"selected\" value=\"([^\"]*)\"");
-            if (!chosen.Success) chosen = Regex.Match(select.Groups[2].Value, "<option[^>]*value=\"([^\"]*)\"");
-            fields[select.Groups[1].Value] = WebUtility.HtmlDecode(chosen.Groups[1].Value);
+            if (!chosen.Success && !select.Value.StartsWith("<select name=\"" + select.Groups[1].Value + "\" size="))
+                chosen = Regex.Match(select.Groups[2].Value, "<option[^>]*value=\"([^\"]*)\"");
+            if (chosen.Success) fields[select.Groups[1].Value] = WebUtility.HtmlDecode(chosen.Groups[1].Value);
         }
     }
 
