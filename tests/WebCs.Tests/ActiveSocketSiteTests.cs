@@ -182,7 +182,8 @@ public class ActiveSocketSiteTests : IClassFixture<ActiveSocketSite>
     [Fact]
     public void WakeOnLanSendsThePacket()
     {
-        using (var listener = new UdpClient(new IPEndPoint(IPAddress.Loopback, 9)))
+        // web.config sends the packet to 127.0.0.2, an address of this machine that no other test listens on
+        using (var listener = new UdpClient(new IPEndPoint(IPAddress.Parse("127.0.0.2"), 9)))
         {
             var answer = site.Open("wakeonlan.aspx").Click("ctlWakeup", ("ctlMacAddress", "00-10-4B-BA-7A-51"));
             Assert.Equal("0: Success", answer["ctlResult"]);

@@ -169,7 +169,8 @@ Public Class ActiveSocketVbSiteTests
 
     <Fact>
     Public Sub WakeOnLanSendsThePacket()
-        Using listener As New UdpClient(New IPEndPoint(IPAddress.Loopback, 9))
+        ' web.config sends the packet to 127.0.0.3, an address of this machine that no other test listens on
+        Using listener As New UdpClient(New IPEndPoint(IPAddress.Parse("127.0.0.3"), 9))
             Dim answer = site.Open("wakeonlan.aspx").Click("ctlWakeup", ("ctlMacAddress", "00-10-4B-BA-7A-51"))
             Assert.Equal("0: Success", answer("ctlResult"))
             Dim from As New IPEndPoint(IPAddress.Any, 0)
