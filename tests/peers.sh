@@ -10,7 +10,7 @@ daemon() {
     exec setsid "$@" </dev/null >/dev/null 2>&1 ) &
 }
 
-for name in www.sockettest.example ntp.timeserver.example ftp.sample-host.example; do
+for name in www.sockettest.example ntp.timeserver.example ftp.sample-host.example snpp.pageallcom.com; do
   grep -q " $name\$" /etc/hosts || echo "127.0.0.1 $name" >> /etc/hosts
 done
 
@@ -89,4 +89,14 @@ daemon dovecot -c "$here/mail/dovecot.conf"
 # SMPP (005): the SMSC stand-in of stubs/SmscServer on 127.0.0.1:2775
 mkdir -p /tmp/smpp-tests && touch /tmp/smpp-tests/submitted.txt
 up tcp 2775 || daemon mono "$here/../stubs/SmscServer/bin/Debug/net48/SmscServer.exe" 2775 "$here/smsc/accounts.txt" /tmp/smpp-tests/submitted.txt
+
+# The 020 site: the HTTP SMS gateway (www/cgi-bin/sendsms.sh), a GSM modem stand-in on the device /dev/ttyGSM0
+# (PIN 1234), the SNPP server stand-in on 444 (the site's default server name points here) and the MMS centre
+# stand-in on 8081 for MM1 and MM7; MM4 goes to aiosmtpd
+mkdir -p /tmp/sms-tests /tmp/gsm-tests && touch /tmp/sms-tests/http.txt /tmp/sms-tests/pages.txt /tmp/sms-tests/mmsc.txt
+chmod 666 /tmp/sms-tests/http.txt      # the CGI script runs as nobody
+pkill -x socat; rm -f /tmp/gsm-tests/unlocked
+daemon socat PTY,link=/dev/ttyGSM0,raw,echo=0,ignoreeof EXEC:"mono $here/../stubs/GsmModem/bin/Debug/net48/GsmModem.exe 1234 /tmp/gsm-tests"
+up tcp 444 || daemon mono "$here/../stubs/SnppServer/bin/Debug/net48/SnppServer.exe" 444 /tmp/sms-tests/pages.txt
+up tcp 8081 || daemon mono "$here/../stubs/MmscServer/bin/Debug/net48/MmscServer.exe" 8081 /tmp/sms-tests/mmsc.txt
 sleep 2

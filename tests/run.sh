@@ -3,7 +3,7 @@
 set -euo pipefail
 cd "$(dirname "$0")/.."
 export DEBIAN_FRONTEND=noninteractive MONO_IOMAP=all
-need="mono-complete xvfb chrony bind9 tftpd-hpa python3-pyftpdlib openssh-server rsh-redone-server openbsd-inetd inetutils-telnetd snmpd snmptrapd libsnmp-base freeradius geoip-bin geoip-database python3-aiosmtpd dovecot-pop3d"
+need="mono-complete xvfb chrony bind9 tftpd-hpa python3-pyftpdlib openssh-server rsh-redone-server openbsd-inetd inetutils-telnetd snmpd snmptrapd libsnmp-base freeradius geoip-bin geoip-database python3-aiosmtpd dovecot-pop3d socat"
 dpkg -s $need >/dev/null 2>&1 || { apt-get update -qq && apt-get install -y -qq $need >/dev/null; }
 dotnet build All.slnx
 bash stubs/AXmsCtrl/setup.sh

@@ -184,7 +184,7 @@ namespace AXmsCtrl
         void Write(uint command, uint status, uint number, byte[] body)
         {
             var pdu = new[] { (uint)(16 + body.Length), command, status, number }
-                .SelectMany(v => BitConverter.GetBytes(v).Reverse()).Concat(body).ToArray();
+                .SelectMany(v => Enumerable.Reverse(BitConverter.GetBytes(v))).Concat(body).ToArray();
             lock (stream) stream.Write(pdu, 0, pdu.Length);
             Log("> " + command.ToString("x8") + " seq " + number + " status " + status);
         }

@@ -1,15 +1,22 @@
 #!/usr/bin/env bash
-# Lays out the toolkit's install root as the programs expect it, with the provider files of Providers/ here, and
-# records it as InstallRoot in Mono's registry (HKLM), as the toolkit's installer would. The registry key and the
-# name of the default provider file are read from the program that uses them (005's SmppDemo.cs).
+# Lays out the toolkit's install root as the programs expect it, with Providers/ and Utilities/ of this folder, and
+# records it as InstallRoot in Mono's registry (HKLM), as the toolkit's installer would. The registry keys and the
+# names of the default provider file and of the demo account file are read from the programs that use them.
 # Start: bash stubs/AXmsCtrl/setup.sh [install root, /usr/local/share/sms-toolkit when left out]; as root.
 set -euo pipefail
 here=$(cd "$(dirname "$0")" && pwd)
 root=${1:-/usr/local/share/sms-toolkit}
-code="$here/../../005_SmppDemo/src/SmppDemo.cs"
-key=$(grep -o 'OpenSubKey("[^"]*"' "$code" | sed 's/OpenSubKey("//; s/"$//; s/\\\\/\\/g')
-name=$(grep -o '[A-Za-z0-9_-]*\.smpp' "$code")
+code=$(cd "$here/../.." && ls 005_SmppDemo/src/*.cs 011_Demo/src/*.vb 020_xmsvb/src/*.vb)
+cd "$here/../.."
 mkdir -p "$root"
-cp -r "$here/Providers" "$root/"
-cp "$here/Providers/Sms/Smpp/default.smpp" "$root/Providers/Sms/Smpp/$name"
-csharp -e "Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@\"$key\").SetValue(\"InstallRoot\", \"$root\");"
+cp -r "$here/Providers" "$here/Utilities" "$root/"
+for name in $(grep -ohE '[A-Za-z0-9_-]+\.smpp' $code | sort -u); do
+  cp "$here/Providers/Sms/Smpp/default.smpp" "$root/Providers/Sms/Smpp/$name"
+done
+for name in $(grep -ohE '[A-Za-z0-9_-]+-labs\.txt' $code | sort -u); do
+  cp "$here/Utilities/labs.txt" "$root/Utilities/$name"
+done
+grep -ohE 'OpenSubKey\("Software[^"]*SMS and MMS Toolkit"' $code | sed 's/OpenSubKey("//; s/"$//; s/\\\\/\\/g' | sort -u |
+while read -r key; do
+  csharp -e "Microsoft.Win32.Registry.LocalMachine.CreateSubKey(@\"$key\").SetValue(\"InstallRoot\", \"$root\");"
+done
