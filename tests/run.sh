@@ -8,4 +8,4 @@ dpkg -s $need >/dev/null 2>&1 || { apt-get update -qq && apt-get install -y -qq 
 dotnet build All.slnx
 bash stubs/AXmsCtrl/setup.sh
 bash tests/peers.sh
-dotnet test All.slnx --no-build "$@"
+xvfb-run -a dotnet test All.slnx --no-build "$@"

@@ -96,6 +96,7 @@ namespace AXmsCtrl
                     var c = new SmsConstants();
                     bool unicode = sms.Format == c.asMESSAGEFORMAT_UNICODE || sms.Format == c.asMESSAGEFORMAT_UNICODE_FLASH || sms.Format == c.asMESSAGEFORMAT_UNICODE_MULTIPART;
                     modem.Command("AT+CMGF=1");
+                    modem.Command("AT+CSMP=" + (sms.RequestDeliveryStatus != 0 ? 49 : 17) + ",167,0,0");   // 49: with a status report
                     modem.Command(unicode ? "AT+CSCS=\"UCS2\"" : "AT+CSCS=\"GSM\"");
                     var data = unicode ? string.Concat(Encoding.BigEndianUnicode.GetBytes(sms.Data ?? "").Select(b => b.ToString("X2"))) : sms.Data ?? "";
                     var answer = modem.Command("AT+CMGS=\"" + sms.Recipient + "\"", true, data + "\u001A");
@@ -104,6 +105,25 @@ namespace AXmsCtrl
                 return reference;
             }, "");
         }
+
+        /// <summary>The state of a sent message, from the status report the network stored for its reference; en route
+        /// while there is none.</summary>
+        public SmsDeliveryStatus QueryStatus(string reference) => Try(() =>
+        {
+            SmsDeliveryStatus status = new SmsDeliveryStatus(1, "");
+            Session(modem =>
+            {
+                modem.Command("AT+CMGF=1");
+                // a status report: +CMGL: <index>,"<stat>",<fo>,<mr>,"<ra>",<tora>,"<scts>","<dt>",<st>
+                foreach (Match m in Regex.Matches(modem.Command("AT+CMGL=\"ALL\""), "\\+CMGL: *\\d+,\"[^\"]*\",\\d+,(\\d+),\"[^\"]*\",\\d+,\"[^\"]*\",\"([^\"]*)\",(\\d+)"))
+                    if (m.Groups[1].Value == reference)
+                    {
+                        int st = int.Parse(m.Groups[3].Value);
+                        status = new SmsDeliveryStatus(st < 32 ? 2 : st < 64 ? 1 : 5, st < 32 || st >= 64 ? m.Groups[2].Value : "");
+                    }
+            });
+            return status;
+        });
 
         /// <summary>Reads the messages in MessageStorage; returns how many there are, for GetMessage.</summary>
         public int Receive() => Try(() =>

@@ -1,7 +1,7 @@
 #!/usr/bin/env bash
 # Lays out the toolkit's install root as the programs expect it, with Providers/ and Utilities/ of this folder, and
 # records it as InstallRoot in Mono's registry (HKLM), as the toolkit's installer would. The registry keys and the
-# names of the default provider file and of the demo account file are read from the programs that use them.
+# names of the default provider files and of the demo account file are read from the programs that use them.
 # Start: bash stubs/AXmsCtrl/setup.sh [install root, /usr/local/share/sms-toolkit when left out]; as root.
 set -euo pipefail
 here=$(cd "$(dirname "$0")" && pwd)
@@ -10,8 +10,10 @@ code=$(cd "$here/../.." && ls 005_SmppDemo/src/*.cs 011_Demo/src/*.vb 020_xmsvb/
 cd "$here/../.."
 mkdir -p "$root"
 cp -r "$here/Providers" "$here/Utilities" "$root/"
-for name in $(grep -ohE '[A-Za-z0-9_-]+\.smpp' $code | sort -u); do
-  cp "$here/Providers/Sms/Smpp/default.smpp" "$root/Providers/Sms/Smpp/$name"
+for kind in smpp http; do
+  for name in $(grep -ohE "[A-Za-z0-9_-]+\\.$kind\\b" $code | sort -u); do
+    cp "$here/Providers/Sms/${kind^}/default.$kind" "$root/Providers/Sms/${kind^}/$name"
+  done
 done
 for name in $(grep -ohE '[A-Za-z0-9_-]+-labs\.txt' $code | sort -u); do
   cp "$here/Utilities/labs.txt" "$root/Utilities/$name"

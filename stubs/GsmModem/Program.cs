@@ -1,7 +1,8 @@
 // Stand-in for a GSM modem, a device that cannot be had here: not a modem, only a program that answers the AT
 // commands of text-mode SMS on its standard input and output, which socat joins to a pseudo-terminal (the device).
 // Its SIM card asks for the PIN it is given until that PIN is entered; each message sent is recorded, and the
-// messages of an inbox file ("sender|time|text" lines) are what AT+CMGL lists. ATD answers CONNECT (a data call).
+// messages of an inbox file ("sender|time|text" lines) are what AT+CMGL lists, with a "delivered" status report for
+// each message sent after AT+CSMP asked for reports. ATD answers CONNECT (a data call).
 // Start: socat PTY,link=/dev/ttyGSM0,raw,echo=0 EXEC:"mono GsmModem.exe <pin> <state folder>"
 //        (the folder keeps the PIN state between runs, sent.txt and inbox.txt)
 using System;
@@ -26,12 +27,19 @@ static class GsmModem
             return b < 0 && line.Length == 0 ? null : line.ToString();
         }
         int sent = 0;
+        bool reports = false;
+        var statusReports = new System.Collections.Generic.List<string>();
         for (string command; (command = Read('\r')) != null;)
         {
             command = command.Trim();
             if (command == "") continue;
             var upper = command.ToUpperInvariant();
-            if (upper.StartsWith("ATD"))
+            if (upper.StartsWith("AT+CSMP="))
+            {
+                reports = (int.Parse(command.Substring(8).Split(',')[0]) & 0x20) != 0;
+                Say("\r\nOK\r\n");
+            }
+            else if (upper.StartsWith("ATD"))
                 Say("\r\nCONNECT\r\n");        // a data call; what follows is left to the machine's own network
             else if (upper == "AT" || upper == "ATE0" || upper.EndsWith("ATH") || upper.StartsWith("AT+CGDCONT=") || upper.StartsWith("AT+CMGF=") || upper.StartsWith("AT+CSCS=") || upper.StartsWith("AT+CPMS=") || upper.StartsWith("AT+CMGD="))
                 Say("\r\nOK\r\n");
@@ -50,6 +58,8 @@ static class GsmModem
                 if (!File.Exists(unlocked)) { Say("\r\n+CMS ERROR: 311\r\n"); continue; }
                 File.AppendAllText(Path.Combine(folder, "sent.txt"), command.Substring(8).Trim('"') + ": " + text + "\n");
                 Say("\r\n+CMGS: " + ++sent + "\r\n\r\nOK\r\n");
+                var now = DateTime.Now.ToString("yy/MM/dd,HH:mm:ss") + "+00";
+                if (reports) statusReports.Add("6," + sent + ",\"" + command.Substring(8).Trim('"') + "\",145,\"" + now + "\",\"" + now + "\",0");
             }
             else if (upper.StartsWith("AT+CMGL"))
             {
@@ -59,7 +69,7 @@ static class GsmModem
                 {
                     var f = l.Split('|');
                     return "\r\n+CMGL: " + (i + 1) + ",\"REC READ\",\"" + f[0] + "\",,\"" + f[1] + "\"\r\n" + f[2];
-                })) + "\r\n\r\nOK\r\n");
+                })) + string.Concat(statusReports.Select((r, i) => "\r\n+CMGL: " + (lines.Length + i + 1) + ",\"REC READ\"," + r)) + "\r\n\r\nOK\r\n");
             }
             else Say("\r\nERROR\r\n");
         }
