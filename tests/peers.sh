@@ -95,8 +95,13 @@ up tcp 2775 || daemon mono "$here/../stubs/SmscServer/bin/Debug/net48/SmscServer
 # stand-in on 8081 for MM1 and MM7; MM4 goes to aiosmtpd
 mkdir -p /tmp/sms-tests /tmp/gsm-tests && touch /tmp/sms-tests/http.txt /tmp/sms-tests/pages.txt /tmp/sms-tests/mmsc.txt
 chmod 666 /tmp/sms-tests/http.txt      # the CGI script runs as nobody
-pkill -x socat; rm -f /tmp/gsm-tests/unlocked
-daemon socat PTY,link=/dev/ttyGSM0,raw,echo=0,ignoreeof EXEC:"mono $here/../stubs/GsmModem/bin/Debug/net48/GsmModem.exe 1234 /tmp/gsm-tests"
+# (and a second one, /dev/ttyGSM1 with its state in /tmp/gsm-tests1, for the tests of 011 that run at the same time)
+pkill -x socat
+for n in 0 1; do
+  state=/tmp/gsm-tests${n#0}
+  mkdir -p $state && rm -f $state/unlocked
+  daemon socat PTY,link=/dev/ttyGSM$n,raw,echo=0,ignoreeof EXEC:"mono $here/../stubs/GsmModem/bin/Debug/net48/GsmModem.exe 1234 $state"
+done
 up tcp 444 || daemon mono "$here/../stubs/SnppServer/bin/Debug/net48/SnppServer.exe" 444 /tmp/sms-tests/pages.txt
 up tcp 8081 || daemon mono "$here/../stubs/MmscServer/bin/Debug/net48/MmscServer.exe" 8081 /tmp/sms-tests/mmsc.txt
 sleep 2

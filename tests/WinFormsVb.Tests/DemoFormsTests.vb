@@ -56,16 +56,18 @@ Public Class DemoFormsTests
 
     <Fact>
     Public Sub GsmSendsQueriesAndReceives()
-        ' the modem stand-in's SIM is unlocked, as after the PIN dialog, and holds one received message
-        File.WriteAllText("/tmp/gsm-tests/unlocked", "")
-        File.WriteAllText("/tmp/gsm-tests/inbox.txt", "+31611111111|26/12/15,08:00:00+00|Hello from the inbox" & vbLf)
+        ' the second modem stand-in (the web tests use the first); its SIM is unlocked, as after the PIN dialog, and
+        ' holds one received message
+        File.WriteAllText("/tmp/gsm-tests1/unlocked", "")
+        File.WriteAllText("/tmp/gsm-tests1/inbox.txt", "+31611111111|26/12/15,08:00:00+00|Hello from the inbox" & vbLf)
         Using form = Shown(Of Demo.SmsGsmForm)()
             Assert.Equal("/dev/ttyGSM0", Find(Of ComboBox)(form, "ctlDevices").Text)
+            Find(Of ComboBox)(form, "ctlDevices").SelectedItem = "/dev/ttyGSM1"
             Dim text = "From the GSM form " & Guid.NewGuid().ToString("N")
             Type(form, ("ctlRecipient", "+31600000031"), ("ctlMessage", text))
             Click(form, "ctlSend")
             Assert.Equal("0: Success", Find(Of TextBox)(form, "ctlResult").Text)
-            Assert.Contains("+31600000031: " & text, File.ReadAllText("/tmp/gsm-tests/sent.txt"))
+            Assert.Contains("+31600000031: " & text, File.ReadAllText("/tmp/gsm-tests1/sent.txt"))
             Dim sent = Find(Of ListView)(form, "ctlSentMessages").Items(0)
             Assert.Equal("DELIVERED", sent.SubItems(3).Text)
             Click(form, "ctlReceive")
@@ -91,10 +93,10 @@ Public Class DemoFormsTests
 
     <Fact>
     Public Sub MmsFormsSendByMm1Mm4AndMm7()
-        File.WriteAllText("/tmp/gsm-tests/unlocked", "")
+        File.WriteAllText("/tmp/gsm-tests1/unlocked", "")
         Dim subject = "MM1 form " & Guid.NewGuid().ToString("N")
         Using form = Shown(Of Demo.MmsMm1Form)()
-            Type(form, ("ctlServerAddress", "http://127.0.0.1:8081/mms"), ("ctlServerAPN", "internet"), ("ctlRecipient", "+31600000033"),
+            Type(form, ("ctlDevices", "/dev/ttyGSM1"), ("ctlServerAddress", "http://127.0.0.1:8081/mms"), ("ctlServerAPN", "internet"), ("ctlRecipient", "+31600000033"),
                  ("ctlSender", "+31600000000"), ("ctlSubject", subject), ("ctlBody", "MM1 from the form"))
             Click(form, "ctlSend")
             Assert.Equal("0: Success", Find(Of TextBox)(form, "ctlResult").Text)
