@@ -39,4 +39,30 @@ public class SmppDemoTests
         Assert.DoesNotContain("Enter recipient", output);
         Assert.Contains("Ready.", output);
     }
+
+    [Fact]
+    public void AReceiverGetsTheMessagesForItsAddressRange()
+    {
+        var constants = new AXmsCtrl.SmsConstants();
+        AXmsCtrl.SmsProtocolSmpp Bound(int mode, string range) => new AXmsCtrl.SmsProtocolSmpp
+        {
+            Server = "127.0.0.1", ServerPort = 2775, SystemID = "smpptest", SystemPassword = "Smpp-Pass", SystemMode = mode, AddressRange = range,
+        };
+        var receiver = Bound(constants.asSMPPMODE_RECEIVER, "+31600000040");
+        receiver.Connect();
+        Assert.Equal(0, receiver.LastError);
+        var sender = Bound(constants.asSMPPMODE_TRANSMITTER, "");
+        sender.Connect();
+        object message = new AXmsCtrl.SmsMessage { Recipient = "+31600000040", Data = "Über the SMSC", Format = constants.asMESSAGEFORMAT_UNICODE };
+        sender.Send(ref message);
+        Assert.Equal(0, sender.LastError);
+        sender.Disconnect();
+        AXmsCtrl.SmsMessage received = null;
+        for (int i = 0; i < 50 && (received = receiver.GetFirstMessage()) == null; i++) System.Threading.Thread.Sleep(100);
+        Assert.Equal("Über the SMSC", received.Data);
+        Assert.Equal(constants.asMESSAGEFORMAT_UNICODE, received.Format);
+        Assert.Null(receiver.GetNextMessage());
+        Assert.NotEqual(0, receiver.LastError);
+        receiver.Disconnect();
+    }
 }
