@@ -193,6 +193,7 @@ namespace AXmsCtrl
         void Read()
         {
             var s = stream;
+            var c = client;
             DateTime lastKeepAlive = DateTime.UtcNow;
             try
             {
@@ -203,7 +204,7 @@ namespace AXmsCtrl
                         lastKeepAlive = DateTime.UtcNow;
                         lock (responses) Write(EnquireLink, 0, ++sequence, new byte[0]);
                     }
-                    if (!client.Client.Poll(200000, SelectMode.SelectRead)) continue;
+                    if (!c.Client.Poll(200000, SelectMode.SelectRead)) continue;
                     var header = ReadBytes(s, 16);
                     uint U(int at) => (uint)(header[at] << 24 | header[at + 1] << 16 | header[at + 2] << 8 | header[at + 3]);
                     uint length = U(0), command = U(4), status = U(8), number = U(12);
@@ -218,7 +219,7 @@ namespace AXmsCtrl
                     else Write(GenericNack, 3, number, new byte[0]);
                 }
             }
-            catch (Exception e) when (e is IOException || e is ObjectDisposedException || e is SocketException) { }
+            catch (Exception) { }      // the connection ended or was closed: Request then reports it
             lock (responses) Monitor.PulseAll(responses);
         }
 
