@@ -67,9 +67,7 @@ namespace AXmsCtrl
         /// <summary>Each text and file of the slides in order: (content type, name, data).</summary>
         internal IEnumerable<(string Type, string Name, byte[] Data)> Parts() => Slides.SelectMany((slide, i) =>
             slide.Texts.Select((text, j) => ("text/plain", "text" + (i + 1) + "_" + (j + 1) + ".txt", Encoding.UTF8.GetBytes(text)))
-                .Concat(slide.Files.Select(file => (MimeTypes.GetMimeType(LocalFile(file)), Path.GetFileName(LocalFile(file)), File.ReadAllBytes(LocalFile(file))))));
-
-        static string LocalFile(string path) => Path.DirectorySeparatorChar == '/' ? path.Replace('\\', '/') : path;
+                .Concat(slide.Files.Select(ComBase.LocalPath).Select(file => (MimeTypes.GetMimeType(file), Path.GetFileName(file), File.ReadAllBytes(file)))));
 
         /// <summary>The slides as one MIME entity, multipart/mixed.</summary>
         internal Multipart Content()

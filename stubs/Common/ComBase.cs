@@ -26,7 +26,7 @@ namespace ASOCKETLib
         public virtual void Clear() { LastError = 0; }
 
         /// <summary>A path as the callers write it (Windows separators, perhaps a drive letter), made usable here.</summary>
-        protected static string LocalPath(object path)
+        protected internal static string LocalPath(object path)
         {
             var text = Convert.ToString(path);
             if (Path.DirectorySeparatorChar != '/') return text;
